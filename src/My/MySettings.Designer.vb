@@ -33,5 +33,41 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        '//リストの列幅 (カンマ区切り)
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property YahooFSize() As String
+            Get
+                Return CType(Me("YahooFSize"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("YahooFSize") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property RakutenFSize() As String
+            Get
+                Return CType(Me("RakutenFSize"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("RakutenFSize") = value
+            End Set
+        End Property
     End Class
+End Namespace
+
+Namespace My
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.KensakunShop.My.MySettings
+            Get
+                Return Global.KensakunShop.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

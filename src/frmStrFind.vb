@@ -1,0 +1,4 @@
+Public Class frmStrFind
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -386,7 +386,7 @@ Partial Public Class frmMain
         Dim sepstr(), AddStr(), str2() As String
 
         sepstr = linedata.Split(ControlChars.Tab)
-        ' ReDim gives sepstr.Length + 1 slots. Only the first 20 are filled here and the rest stay
+        ' ReDim gives sepstr.Length + 1 slots. Only the first 19 are filled here and the rest stay
         ' Nothing.
         ReDim AddStr(sepstr.Length)
 
@@ -404,8 +404,6 @@ Partial Public Class frmMain
             ' catch.
             read_cnt = sepstr(0)                  '//行数取得 
             AddStr(i) = sepstr(1).Trim            '//ショップID取得()
-            i = i + 1
-            AddStr(i) = sepstr(2).Trim
             i = i + 1
             '「 (AAA)BBBB」部分の分割 
             str2 = sepstr(4).Split("(")

@@ -19,6 +19,8 @@ Partial Public Class frmMain
         AxScExec1.Stop("")
         AxScExec1.Exec(scriptname & ",param" & engine & ".txt,1000," & User_id & "," & Mode & ",1")
 
+        ' 中断した時は *EXECRET の fm.Close で閉じ済みのフォームが破棄されている
+        If fm.IsDisposed Then fm = New frmCategry
         fm.lblMsg.Text = IIf(engine = "Yahoo", "Ｙａｈｏｏ", "楽天") & "のカテゴリー情報を取得中です"
         Me.Cursor = Cursors.WaitCursor
         fm.ShowDialog()

@@ -3,6 +3,8 @@ Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs every test body on one thread, since the program's default forms (My.Forms) belong to the
 ''' thread that asks for them. Modal boxes are answered from a queue of replies, as a user would.

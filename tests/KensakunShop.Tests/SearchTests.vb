@@ -132,6 +132,21 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub ViewBeforeAnySearchShowsNoRows()
+        Ui.Run(Sub()
+                   Dim f As frmMain = Fresh()
+                   Click(f.menuCategoryList)
+                   f.dgYahooCtgy.Item(1, 0).Value = True
+                   Raise(f.dgYahooCtgy, "OnCellEndEdit", New DataGridViewCellEventArgs(1, 0))
+                   Answer(DialogResult.No)
+                   Click(f.btnYahooView)
+                   Assert.Equal(0, f.dgYahooList.RowCount)
+                   Assert.Equal("0件", f.lblYDataMax.Text)
+                   Assert.False(f.btnYNext.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub StoredRowsAreShownAHundredAPage()
         Ui.Run(Sub()
                    Dim f As frmMain = Fresh()

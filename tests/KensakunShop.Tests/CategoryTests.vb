@@ -74,8 +74,7 @@ Public Class CategoryTests
         Ui.Run(Sub()
                    Dim f As frmMain = Fresh()
                    Click(f.menuCategoryList)
-                   f.dgYahooCtgy.Item(1, 2).Value = True
-                   Raise(f.dgYahooCtgy, "OnCellEndEdit", New DataGridViewCellEventArgs(1, 2))
+                   SearchTests.Check(f.dgYahooCtgy, 2, True)
                    Calls("CtgyLastDate", "Yahoo")
                    UseSite("yahoo_shop_category_list", {"食品" & vbTab & "スイーツ" & vbTab & "9", "g" & vbTab & "新カテゴリ" & vbTab & "1",
                                                         "ファッション" & vbTab & "レディースファッション" & vbTab & "3"})

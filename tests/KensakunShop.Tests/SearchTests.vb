@@ -9,11 +9,16 @@ Public Class SearchTests
         Return String.Join(vbTab, f)
     End Function
 
-    ''' <summary>Checks the category in row as a click in the grid does, then starts the search.</summary>
+    ''' <summary>Sets the check box of the category in row as a click in the grid does.</summary>
+    Friend Shared Sub Check(ByVal dg As DataGridView, ByVal row As Integer, ByVal value As Boolean)
+        dg.Item(1, row).Value = value
+        Raise(dg, "OnCellEndEdit", New DataGridViewCellEventArgs(1, row))
+    End Sub
+
+    ''' <summary>Checks the categories in rows, then starts the search.</summary>
     Friend Shared Sub Search(ByVal dg As DataGridView, ByVal ParamArray rows() As Integer)
         For Each row As Integer In rows
-            dg.Item(1, row).Value = True
-            Raise(dg, "OnCellEndEdit", New DataGridViewCellEventArgs(1, row))
+            Check(dg, row, True)
         Next
         Answer(DialogResult.Yes)
         Click(If(dg Is Main().dgYahooCtgy, Main().btnYahooView, Main().btnRakutenView))
@@ -136,8 +141,7 @@ Public Class SearchTests
         Ui.Run(Sub()
                    Dim f As frmMain = Fresh()
                    Click(f.menuCategoryList)
-                   f.dgYahooCtgy.Item(1, 0).Value = True
-                   Raise(f.dgYahooCtgy, "OnCellEndEdit", New DataGridViewCellEventArgs(1, 0))
+                   Check(f.dgYahooCtgy, 0, True)
                    Answer(DialogResult.No)
                    Click(f.btnYahooView)
                    Assert.Equal(0, f.dgYahooList.RowCount)
@@ -160,15 +164,13 @@ Public Class SearchTests
                    ' At most 100 records a category come from the trial service.
                    Assert.Equal(100, f.dgYahooCtgy.Item(3, 0).Value)
 
-                   f.dgYahooCtgy.Item(1, 0).Value = False
-                   Raise(f.dgYahooCtgy, "OnCellEndEdit", New DataGridViewCellEventArgs(1, 0))
+                   Check(f.dgYahooCtgy, 0, False)
                    Answer(DialogResult.No)
                    Click(f.btnYahooView)
                    Assert.Equal(50, f.dgYahooList.RowCount)
                    Assert.False(f.btnYNext.Enabled)
 
-                   f.dgYahooCtgy.Item(1, 0).Value = True
-                   Raise(f.dgYahooCtgy, "OnCellEndEdit", New DataGridViewCellEventArgs(1, 0))
+                   Check(f.dgYahooCtgy, 0, True)
                    Answer(DialogResult.No)
                    Click(f.btnYahooView)
                    Assert.Equal(100, f.dgYahooList.RowCount)

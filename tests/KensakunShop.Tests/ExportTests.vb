@@ -39,7 +39,7 @@ Public Class ExportTests
     Public Sub SaveWritesTheCheckedCategoriesAsCsv()
         Ui.Run(Sub()
                    Dim f As frmMain = Searched()
-                   Dim csv As String = Path.Combine(Path.GetTempPath(), "kensakun-test", Guid.NewGuid().ToString("N") & ".csv")
+                   Dim csv As String = NewDir() & ".csv"
                    Answer(Sub(box) SaveAs(box, csv))
                    Click(f.menuSave)
                    Dim lines As String() = File.ReadAllLines(csv)
@@ -83,7 +83,7 @@ Public Class ExportTests
         Ui.Run(Sub()
                    Dim f As frmMain = Searched()
                    AddShops(f, 49998)
-                   Dim csv As String = Path.Combine(Path.GetTempPath(), "kensakun-test", Guid.NewGuid().ToString("N") & ".csv")
+                   Dim csv As String = NewDir() & ".csv"
                    Answer(Sub(box) SaveAs(box, csv))
                    Click(f.menuSave)
                    Assert.Equal(50001, File.ReadAllLines(csv.Replace(".csv", "-1.csv")).Length)

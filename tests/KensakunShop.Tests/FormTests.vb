@@ -1,9 +1,5 @@
 Public Class FormTests
 
-    Private Shared Function NewDir() As String
-        Return Path.Combine(Path.GetTempPath(), "kensakun-test", Guid.NewGuid().ToString("N"))
-    End Function
-
     <Fact>
     Public Sub SettingsDialogMovesTheSaveFolder()
         Ui.Run(Sub()

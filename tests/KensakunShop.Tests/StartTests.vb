@@ -44,7 +44,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub FirstStartSetsUpAndNextStartReadsTheSettings()
-        Dim work As String = Path.Combine(Path.GetTempPath(), "kensakun-test", Guid.NewGuid().ToString("N"))
+        Dim work As String = NewDir()
         Directory.CreateDirectory(work)
         File.Copy("initshoplist.mdb", Path.Combine(work, "initshoplist.mdb"))
         InDomain("FirstStart", work)

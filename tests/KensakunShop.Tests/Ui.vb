@@ -145,7 +145,7 @@ Public Module Ui
             Calls("YahooHeaderView")
             Calls("RakutenHeaderView")
         End If
-        Dim root As String = Path.Combine(Path.GetTempPath(), "kensakun-test", Guid.NewGuid().ToString("N"))
+        Dim root As String = NewDir()
         Calls("CloseMDBFile")
         f.KensaClass.SaveDir = root & "\save"
         f.KensaClass.TempDir = root & "\temp"
@@ -163,9 +163,14 @@ Public Module Ui
         Return f
     End Function
 
+    ''' <summary>A new folder name under the temporary folder.</summary>
+    Public Function NewDir() As String
+        Return Path.Combine(Path.GetTempPath(), "kensakun-test", Guid.NewGuid().ToString("N"))
+    End Function
+
     ''' <summary>A site of its own for the scraper stand-in: file name and lines.</summary>
     Public Sub UseSite(ByVal ParamArray files() As Object)
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "kensakun-test", Guid.NewGuid().ToString("N"))
+        Dim dir As String = NewDir()
         Directory.CreateDirectory(dir)
         For i As Integer = 0 To files.Length - 1 Step 2
             File.WriteAllLines(Path.Combine(dir, files(i) & ".txt"), CType(files(i + 1), IEnumerable(Of String)))

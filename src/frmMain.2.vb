@@ -89,7 +89,7 @@ Partial Public Class frmMain
             For Each cell As DataGridViewColumn In .Columns
                 cell.SortMode = DataGridViewColumnSortMode.NotSortable
             Next
-            .Columns(YahooFCnt).DefaultCellStyle.Format = Format("ddddd ttttt", "")
+            .Columns(YahooFCnt).DefaultCellStyle.Format = "G"
         End With
         With dgRakutenList
             .AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray

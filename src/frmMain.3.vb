@@ -271,6 +271,8 @@ Partial Public Class frmMain
         Else
             Dim param As Object = "param" & SearchEng & ".txt"
             If Not MakeScriptFile(SearchEng) Then
+                tsStatusLabel1.Text = "ネット検索 - 停止中"
+                SearchEng = ""
                 Return res
             End If
 
@@ -533,6 +535,7 @@ Partial Public Class frmMain
             oda.Read()
 
             RCnt = oda(0)
+            oda.Close()
             If RCnt = 0 Or idx < 0 Then
                 MessageBox.Show("出力するデータがありません。", _
                                    "自動検索くん for ネット通販店舗検索", MessageBoxButtons.OK)
@@ -627,6 +630,7 @@ Partial Public Class frmMain
                 Loop
                 sw.Close()
             End If
+            oda.Close()
             Me.Cursor = Cursors.Default
             System.Diagnostics.Process.Start(KensaClass.TempDir & "\temp.csv")
         Catch ex As Exception

@@ -64,6 +64,7 @@ Partial Public Class frmMain
             Dim rdr As System.Data.OleDb.OleDbDataReader = Cm.ExecuteReader()
             rdr.Read()
             Dim recordCount As Integer = CType(rdr(0), Integer)
+            rdr.Close()
 
             If recordCount = 0 Or S < 0 Then
                 MessageBox.Show("出力するデータがありません。", "自動検索くん for ネット通販店舗検索", MessageBoxButtons.OK)
@@ -95,7 +96,7 @@ Partial Public Class frmMain
             fileext = Path.GetExtension(filename)
             ' fileMain is the path without its extension, so the part number goes before it:
             ' List.csv becomes List-1.csv.
-            fileMain = filename.Replace(fileext, "")
+            fileMain = filename.Substring(0, filename.Length - fileext.Length)
 
             FNo = 0
 
@@ -166,7 +167,7 @@ Partial Public Class frmMain
                 sw.WriteLine(FWStr)
                 FLine = FLine + 1
                 'ファイル溢れ対策
-                If FLine >= OutDataMax Then
+                If FLine >= OutDataMax And NLine < recordCount Then
                     sw.Close()
                     sw = New StreamWriter(fileMain & "-" & CStr(FNo) & fileext, False, System.Text.Encoding.Default)
                     FNo = FNo + 1
@@ -175,6 +176,7 @@ Partial Public Class frmMain
                 End If
 
             Loop
+            rdr.Close()
             sw.Close()
             Me.Cursor = Cursors.Default
 
@@ -508,7 +510,7 @@ Partial Public Class frmMain
             retdata = AddStr                '//取得データの確認
             set_rakuten_shop = True
         Catch ex As Exception
-            MakeLogList("Rakuten ErrorData =", linedata & " " & ex.Message & " " & sepstr(2))
+            MakeLogList("Rakuten ErrorData =", linedata & " " & ex.Message & " " & If(sepstr.Length > 2, sepstr(2), ""))
             set_rakuten_shop = False
         End Try
 
@@ -716,6 +718,7 @@ Partial Public Class frmMain
             scise.Close()
             MakeScriptFile = True
         Catch ex As Exception
+            If scise IsNot Nothing Then scise.Close()
             MessageBox.Show(SciptPath & "が作成できませんでした。検索を開始できません。", "自動検索くん for ネット通販店舗検索")
             MakeScriptFile = False
         End Try

@@ -77,6 +77,22 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub ShortRakutenLineIsLoggedAndLeftOut()
+        Ui.Run(Sub()
+                   Dim f As frmMain = Fresh()
+                   f.TabControl1.SelectedIndex = 1
+                   Raise(f.TabControl1, "OnSelectedIndexChanged", EventArgs.Empty)
+                   Click(f.menuCategoryList)
+                   UseSite("rakuten_shop", {"スイーツ" & vbTab & "r9", File.ReadAllLines(Path.Combine(Site, "rakuten_shop.txt")).First(Function(l) l.StartsWith("スイーツ"))})
+                   Answer(DialogResult.OK)
+                   Search(f.dgRakutenCtgy, 1)
+                   WaitFor(Function() Not f.menuStop.Enabled)
+                   Assert.Equal(1, f.dgRakutenList.RowCount)
+                   Assert.Contains(f.lbLogList.Items.Cast(Of String)(), Function(l) l.Contains("Rakuten ErrorData =1" & vbTab & "r9"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SearchingAgainReplacesTheStoredShops()
         Ui.Run(Sub()
                    Dim f As frmMain = Fresh()

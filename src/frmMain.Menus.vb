@@ -422,8 +422,7 @@ Partial Public Class frmMain
             AddStr(i) = sepstr(11).Trim     '//本店住所
 
             i = i + 1
-            ' RakutenFCnt is 12, so this reads field 12.
-            AddStr(i) = sepstr(RakutenFCnt).Trim     '//業務地〒
+            AddStr(i) = sepstr(12).Trim     '//業務地〒
             i = i + 1
             AddStr(i) = sepstr(14).Trim     '//業務地住所
             i = i + 1
@@ -503,8 +502,7 @@ Partial Public Class frmMain
             i = i + 1
             AddStr(i) = sepstr(18).Trim     '//更新時間
             i = i + 1
-            ' YahooFCnt is 19, so this reads field 19.
-            AddStr(i) = sepstr(YahooFCnt).Trim
+            AddStr(i) = sepstr(19).Trim
             i = i + 1
 
             retdata = AddStr                '//取得データの確認

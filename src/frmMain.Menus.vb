@@ -330,7 +330,7 @@ Partial Public Class frmMain
         '//検索数を設定
         RPageCnt = 1                '//検索開始番号
 
-        DataView("TrakutenList", RPageCnt, RDataMax)
+        DataView("TRakutenList", RPageCnt, RDataMax)
         lblRPage.Text = CStr(RPageCnt) & "/" & CStr(RPageMax)
         If RPageMax > 1 Then
             btnRNext.Enabled = True
@@ -345,7 +345,7 @@ Partial Public Class frmMain
     Private Sub btnRBefore_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRBefore.Click
         dgRakutenList.Rows.Clear()
         RPageCnt = RPageCnt - 1
-        DataView("TrakutenList", RPageCnt, RDataMax)
+        DataView("TRakutenList", RPageCnt, RDataMax)
         lblRPage.Text = CStr(RPageCnt) & "/" & CStr(RPageMax)
         If RPageCnt = 1 Then
             btnRTop.Enabled = False
@@ -359,7 +359,7 @@ Partial Public Class frmMain
     Private Sub btnRNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRNext.Click
         dgRakutenList.Rows.Clear()
         RPageCnt = RPageCnt + 1
-        DataView("TrakutenList", RPageCnt, RDataMax)
+        DataView("TRakutenList", RPageCnt, RDataMax)
         lblRPage.Text = CStr(RPageCnt) & "/" & CStr(RPageMax)
         If RPageCnt = RPageMax Then
             btnRNext.Enabled = False
@@ -374,7 +374,7 @@ Partial Public Class frmMain
     Private Sub btnRLast_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRLast.Click
         dgRakutenList.Rows.Clear()
         RPageCnt = RPageMax
-        DataView("TrakutenList", RPageCnt, RDataMax)
+        DataView("TRakutenList", RPageCnt, RDataMax)
         lblRPage.Text = CStr(RPageCnt) & "/" & CStr(RPageMax)
         btnRTop.Enabled = True
         btnRBefore.Enabled = True

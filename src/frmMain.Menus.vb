@@ -678,21 +678,21 @@ Partial Public Class frmMain
     '//2006.8.20 csv追加
     '//2006.9.17　ショップリストCSV削除
     Private Function MakeScriptFile(ByVal SearchEng As String) As Boolean
-        Dim SciptPath As Object     '//スクリプトパス
+        Dim ScriptPath As String     '//スクリプトパス
         Dim ParamData As String     '//paramデータ
         Dim dgCtgy As DataGridView   'カテゴリーのデータグリッド
 
         Dim ctgyCnt As Integer          'カテゴリ数
         Dim iCtgy As Integer
 
-        Dim scise As StreamWriter   '//検索実行ファイル
+        Dim ParamWriter As StreamWriter   '//検索実行ファイル
         Dim SeCategoryName As String
         ' The file is written in the working directory.
-        SciptPath = "param" & SearchEng & ".txt"
+        ScriptPath = "param" & SearchEng & ".txt"
         Try
             ctgyCnt = 0
 
-            scise = New StreamWriter(CType(SciptPath, String), False, System.Text.Encoding.Default)
+            ParamWriter = New StreamWriter(ScriptPath, False, System.Text.Encoding.Default)
 
             If SearchEng = "Yahoo" Then
                 dgCtgy = Me.dgYahooCtgy
@@ -709,15 +709,15 @@ Partial Public Class frmMain
                     ParamData = "CAT=" & SeCategoryName & ","
 
                     ParamData = ParamData & dgCtgy.Item(5, iCtgy).Value
-                    scise.WriteLine(ParamData)
+                    ParamWriter.WriteLine(ParamData)
                 End If
             Next
 
-            scise.Close()
+            ParamWriter.Close()
             MakeScriptFile = True
         Catch ex As Exception
-            If scise IsNot Nothing Then scise.Close()
-            MessageBox.Show(SciptPath & "が作成できませんでした。検索を開始できません。", "自動検索くん for ネット通販店舗検索")
+            If ParamWriter IsNot Nothing Then ParamWriter.Close()
+            MessageBox.Show(ScriptPath & "が作成できませんでした。検索を開始できません。", "自動検索くん for ネット通販店舗検索")
             MakeScriptFile = False
         End Try
     End Function

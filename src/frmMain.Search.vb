@@ -269,7 +269,7 @@ Partial Public Class frmMain
             SearchEng = ""
             Return "NoSearch"
         Else
-            Dim param As Object = "param" & SearchEng & ".txt"
+            Dim param As String = "param" & SearchEng & ".txt"
             If Not MakeScriptFile(SearchEng) Then
                 tsStatusLabel1.Text = "ネット検索 - 停止中"
                 SearchEng = ""
@@ -304,11 +304,11 @@ Partial Public Class frmMain
             menuCategoryList.Enabled = False
 
             '   EXECパラメータセット  
-            Dim page As Object = 1
-            Dim CrLf As Object = 1000
+            Dim page As Integer = 1
+            Dim CrLf As Integer = 1000
             ' Comma-separated arguments in a fixed order, e.g.
             ' "yahoo_shop,paramYahoo.txt,1000,<User_id>,<Mode>,1".
-            Dim cmdLine As Object = scriptname & "," & param & "," & CrLf & "," _
+            Dim cmdLine As String = scriptname & "," & param & "," & CrLf & "," _
                                & User_id & "," & Mode & "," & page
 
             If KensaClass.UseProxy Then

@@ -27,7 +27,7 @@ Partial Public Class frmMain
     End Function
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim bt As Object
+        Dim bt As Integer
         Dim dbOpened As Boolean
         Dim frmSet As frmSetting
 
@@ -38,7 +38,7 @@ Partial Public Class frmMain
         bt = InStr(Environment.CommandLine, "-mode=")
         If bt > 0 Then
             Try
-                Mode = Integer.Parse(Environment.CommandLine.ToString.Substring(bt + 5))
+                Mode = Integer.Parse(Environment.CommandLine.Substring(bt + 5))
             Catch
                 Mode = 0
             End Try
@@ -205,13 +205,13 @@ Partial Public Class frmMain
     Public Sub CheckVersion()
         Try
             Dim m As Match
-            Dim newver As Object
-            Dim curver As Object
+            Dim newver As Double
+            Dim curver As Double
             Dim reg As Regex
             ' 正規表現を作成します。
-            Dim serverpage As Object = GetWebPage("http://www.shopsearch-vendor.example/AppAbout/NetShop/KensakunNetShopSampleUPdateCheck.php")
+            Dim serverpage As String = GetWebPage("http://www.shopsearch-vendor.example/AppAbout/NetShop/KensakunNetShopSampleUPdateCheck.php")
             reg = New Regex(".*CurVer=V([0-9\.]*).*")
-            m = reg.Match(CStr(serverpage))
+            m = reg.Match(serverpage)
             If IsNothing(m.Groups(1).Value) Then
                 Exit Sub
             End If

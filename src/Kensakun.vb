@@ -11,7 +11,7 @@ Public Class Kensakun
 
 	Public UseProxy As Boolean = False
 	Public ProxyHost As String = "localhost"
-	Public ProxyPort As String = CStr(8080)
+	Public ProxyPort As String = "8080"
 	Public SaveDir As String									'商品データ保存用ディレクトリ
 	Public TempDir As String									'商品データ一時用(テンポラリ？)ディレクトリ
 	Public UsedMySQL As Boolean = False
@@ -43,9 +43,9 @@ Public Class Kensakun
 	''' Returns True only when the file exists and was read. A missing file or any failure returns
 	''' False and leaves the main window's settings untouched.
 	''' </summary>
-	Public Function IniReader() As Object
-		Dim re As Object = False
-		Dim fs As Object = Nothing
+	Public Function IniReader() As Boolean
+		Dim re As Boolean = False
+		Dim fs As System.IO.FileStream = Nothing
 		Try
 			Dim dirFull As String = System.IO.Directory.GetCurrentDirectory()
 			If System.IO.File.Exists(dirFull & "\" & ConfigFile) = True Then

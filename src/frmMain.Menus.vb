@@ -639,7 +639,7 @@ Partial Public Class frmMain
 
     '//Iniファイルの読み込み
     Private Sub ReadIniFile()
-        Dim openfound As Object
+        Dim openfound As Boolean
         openfound = False
         ' The settings file is looked up relative to the working directory.
         If File.Exists("KensakunVB.xml") Then

@@ -63,7 +63,7 @@ Partial Public Class frmMain
             Dim Cm As New System.Data.OleDb.OleDbCommand(RepSQL, CN)
             Dim rdr As System.Data.OleDb.OleDbDataReader = Cm.ExecuteReader()
             rdr.Read()
-            Dim recordCount As Integer = CType(rdr(0), Integer)
+            Dim recordCount As Integer = rdr(0)
             rdr.Close()
 
             If recordCount = 0 Or S < 0 Then
@@ -156,13 +156,13 @@ Partial Public Class frmMain
                 End If
 
                 '1行カンマ変換処理
-                FWStr = CType(NLine, String) & "," & Replace(CType(rdr(0), String), ",", "，")
+                FWStr = NLine & "," & Replace(rdr(0), ",", "，")
                 For i = 1 To FCnt - 1
                     'メール表示なしでメール(あればインサート項目)
                     If i = InsertMail And MailView = False Then
                         Continue For
                     End If
-                    FWStr = FWStr & "," & Replace(CType(rdr(i), String), ",", "，")
+                    FWStr = FWStr & "," & Replace(rdr(i), ",", "，")
                 Next
                 sw.WriteLine(FWStr)
                 FLine = FLine + 1
@@ -733,13 +733,13 @@ Partial Public Class frmMain
                 Select Case type
                     Case "First"
                         MakeLogDay = DateTime.Now
-                        ViewLogStr = "*** Kensakun2 Start ***  " & CType(DateTime.Now, String)
+                        ViewLogStr = "*** Kensakun2 Start ***  " & DateTime.Now
                         ' First truncates a log named by month and day only. March 5 gives
                         ' kensakun3-5.txt, so the same date a year later overwrites it. Later
                         ' entries append to MakeLogDay's file, not the current day's.
                         sw = New StreamWriter(New FileStream(KensaClass.TempDir & "\log\kensakun" & MakeLogDay.Month & "-" & MakeLogDay.Day & ".txt", FileMode.Create))
                     Case "End"
-                        ViewLogStr = "*** Kensakun2 End ***  " & CType(DateTime.Now, String)
+                        ViewLogStr = "*** Kensakun2 End ***  " & DateTime.Now
                         sw = New StreamWriter(New FileStream(KensaClass.TempDir & "\log\kensakun" & MakeLogDay.Month & "-" & MakeLogDay.Day & ".txt", FileMode.Append))
                     Case Else
                         ViewLogStr = String.Format("{0:HH:mm}", DateTime.Now) & " " & type & data

@@ -8,7 +8,7 @@ Partial Public Class frmMain
     Private Function DataView(ByVal TableName As String, ByVal PageCnt As Integer, ByVal DataMax As Integer) As Boolean
         Dim oDataGrid As DataGridView
         Dim oDataSet As DataSet
-        Dim iLoopCnt, lineCnt, ColMax As Integer
+        Dim iLoopCnt, lineCnt As Integer
         Dim oRow As DataRow
 
         ' Any other table name selects the Rakuten grid and dataset.

@@ -35,21 +35,8 @@ Public Class frmSetting
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
 
-        Dim iSts As Integer
-
-        'ファイルの書き込み
-        Dim nFileNo As Integer
-
-        Dim Str As String
-
         ' Cancel here returns before any value is copied or written.
         If MessageBox.Show("設定内容を保存しますか？", "自動検索くん for ネット通販店舗検索", MessageBoxButtons.OKCancel) = Windows.Forms.DialogResult.Cancel Then Exit Sub
-
-        Str = lblSaveDir.Text
-
-        Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
-
-        Str = lblTempDir.Text
 
         ' Set before IniWriter is called so that the call sees the new values.
         frmMain.KensaClass.UseProxy = chkPServer.Checked

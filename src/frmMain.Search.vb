@@ -216,10 +216,10 @@ Partial Public Class frmMain
     ''' Returns "NoSearch" only when the user declines the internet search; every other exit returns
     ''' "".
     ''' </summary>
-    Public Function Search_Click() As Object
+    Public Function Search_Click() As String
         '   ネット検索
         '
-        Dim res As Object = ""
+        Dim res As String = ""
         If TabControl1.SelectedIndex = 0 Then
             SearchEng = "Yahoo"
             TableName = "TYahooList"

@@ -224,7 +224,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub menuHelp_Click1(ByVal sender As Object, ByVal e As EventArgs) Handles menuHelp.Click
+    Private Sub menuHelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuHelp.Click
         System.Diagnostics.Process.Start("http://www.maker.example/seihin/KensakunITP/KensakunNetShopHelp.html")
     End Sub
 
